@@ -1,0 +1,44 @@
+Imports System.Net
+Module Mdl_Download
+    Public Sub MDL_Download_File(ByVal _Usrl As String)
+        Dim desPath As String = My.Application.Info.DirectoryPath & "\New_" & getFileName(_Usrl)
+
+        Dim wc As New WebClient
+        Try
+            wc.DownloadFile(_Usrl, desPath)
+            Shell("New_" & getFileName(_Usrl) & " Move")
+            End
+            My.Computer.FileSystem.MoveFile(desPath, desPath)
+        Catch ex As Exception
+            MsgBox("خطا در دانلود فایل" & vbCrLf & ex.Message)
+
+        End Try
+    End Sub
+    Private Function getFileName(ByVal url As String) As String
+        Dim tmpStr As String = String.Empty
+        Dim arrList() As String = Split(url, "/")
+        Dim i As Integer = arrList.Length - 1
+        tmpStr = arrList(i).ToString
+        Return tmpStr
+    End Function
+
+    Sub Main()
+        Try
+            Dim FileNew, FileOld, Param As String
+            FileNew = My.Application.Info.DirectoryPath & "\New_" & My.Application.Info.AssemblyName & ".exe" ' مسیر فایل جدید
+            FileOld = Replace(FileNew, "New_", "")  ' مسیر فایل قدیمی
+            Param = Command() ' دستور ارسال شده
+            If Param.Trim = "Move" Then          '__________________ اسم و مسیر فایل پارامتر ارسال شده
+                Kill(FileOld)                    '_پاک کردن فایل قدیمی
+                My.Computer.FileSystem.CopyFile(FileNew, FileOld)  '_ کپی کردن ورژن جدید
+                Shell(FileOld & " Del")
+                End
+            ElseIf Param.Trim = "Del" Then
+                Kill(FileNew)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            End
+        End Try
+    End Sub
+End Module
