@@ -1,5 +1,6 @@
 ' Stand-in for Stimulsoft Reports' viewer: shows the rendered lines of its report, and a close
-' button that raises Close.
+' button that raises Close; as a dialog's button it also ends the dialog (Cancel), so that
+' Mono re-enables the owner when the form is disposed from that event.
 Namespace Stimulsoft.Report.Viewer
 
     Public Enum StiPageViewMode
@@ -15,7 +16,7 @@ Namespace Stimulsoft.Report.Viewer
         Public Property ShowZoom As Boolean
 
         Public ReadOnly Page As New TextBox With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Both, .WordWrap = False}
-        Public ReadOnly CloseButton As New Button With {.Text = "X", .Dock = DockStyle.Top}
+        Public ReadOnly CloseButton As New Button With {.Text = "X", .Dock = DockStyle.Top, .DialogResult = DialogResult.Cancel}
         Private _Report As StiReport
 
         Public Sub New()
