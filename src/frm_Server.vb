@@ -14,7 +14,7 @@ Public Class frm_Server
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        M_Madad.Url = "http://service-host.example/Webservice/madad.asmx"
+        M_Madad.Url = My.Settings.MadadServer_Madad_Service_Madad
         M_Madad.Timeout = 300000
 
         Mdl_Wait(Me, "لطفا چند لحظه صبر كنيد...")

@@ -1,14 +1,14 @@
 Namespace Madad_Service
 
     ''' <summary>
-    ''' Data holder filled by XmlSerializer from the service reply. The XmlType namespace must match
-    ''' the service's own, or no element is matched and every field stays at its default.
+    ''' Data holder filled by XmlSerializer from the service reply. The XmlType namespace is the
+    ''' service's own (as in Madad.vb), so that the elements of a reply are matched.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.18408"),  _
      System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.sample-service.example/")>  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.aidnet.example/")>  _
     Public Class UserObject
         Inherits Object
 
@@ -135,7 +135,7 @@ Namespace Madad_Service
      System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.sample-service.example/")>  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.aidnet.example/")>  _
     Public Class MessageObject
         Inherits Object
 
@@ -184,7 +184,7 @@ Namespace Madad_Service
      System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.sample-service.example/")>  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.aidnet.example/")>  _
     Public Class MadadObject
         Inherits Object
 
@@ -686,7 +686,7 @@ Namespace Madad_Service
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.18408"),  _
      System.SerializableAttribute(),  _
-     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.sample-service.example/")>  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://webservice.aidnet.example/")>  _
     Public Enum Find_Type
 
         Name_Madad
