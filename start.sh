@@ -12,4 +12,4 @@ if [ -z "$DISPLAY" ]; then
     export DISPLAY=:99
 fi
 cd src/bin/Debug/net48
-MONO_IOMAP=all exec mono MadadServer.exe
+LANG=C.UTF-8 MONO_IOMAP=all exec mono MadadServer.exe

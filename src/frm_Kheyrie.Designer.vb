@@ -32,6 +32,7 @@ Partial Class frm_Kheyrie
         '
         'Label1
         '
+        Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(290, 15)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(90, 25)

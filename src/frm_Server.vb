@@ -204,7 +204,6 @@ E:
             DGW_.Columns(6).Width = 60
             DGW_.Columns(7).Width = 100
             DGW_.Columns(8).Width = 50
-            DGW_.Columns(9).Width = 0
             DGW_.Columns(10).Width = 180
             DGW_.Columns(9).Visible = False
         Else

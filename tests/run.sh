@@ -11,4 +11,4 @@ if [ -z "$DISPLAY" ]; then
     export DISPLAY=:98
 fi
 cd tests/MadadServer.Tests/bin/Debug/net48
-MONO_IOMAP=all mono xunit.console.exe MadadServer.Tests.dll -noappdomain -parallel none
+LANG=C.UTF-8 MONO_IOMAP=all mono xunit.console.exe MadadServer.Tests.dll -noappdomain -parallel none
