@@ -1,6 +1,6 @@
 ' Stand-in for the national Madad SOAP service: an HTTP listener on 127.0.0.1 at
 ' /Webservice/madad.asmx that answers the SOAP 1.1 document/literal messages of the program's proxy
-' (Madad_Service/Madad.vb) from its data file, and keeps the lists it receives in a folder, one file
+' (Madad_Service/Madad.vb) from its data file, read at each request, and keeps the lists it receives in a folder, one file
 ' a charity. It also serves the program file that Get_Update_Url names.
 ' Usage: MadadService <port> <data file> <lists folder> <program file>
 Imports System.IO
@@ -13,10 +13,10 @@ Module Service
     ReadOnly Ns As XNamespace = "http://webservice.aidnet.example/"
     ReadOnly Soap As XNamespace = "http://schemas.xmlsoap.org/soap/envelope/"
     Dim Data As XElement
-    Dim Lists_Folder, Program_File, Prefix As String
+    Dim Data_File, Lists_Folder, Program_File, Prefix As String
 
     Sub Main(ByVal Args As String())
-        Data = XElement.Load(Args(1))
+        Data_File = Args(1)
         Lists_Folder = Args(2)
         Program_File = Args(3)
         Prefix = "http://127.0.0.1:" & Args(0) & "/"
@@ -38,6 +38,7 @@ Module Service
 
     Sub Answer(ByVal Context As HttpListenerContext)
         Dim Bytes As Byte()
+        Data = XElement.Load(Data_File)
         If Context.Request.HttpMethod = "GET" Then
             Bytes = File.ReadAllBytes(Program_File)
         Else

@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Runs a step of the program while a timer answers the dialogs it opens: each message box is
-''' recorded and answered with the next of the given replies (OK when they run out); any other
+''' recorded and answered with the next of the given replies (Cancel when they run out); any other
 ''' form is handed to the given handler.
 ''' </summary>
 Module Ui
@@ -18,7 +18,7 @@ Module Ui
                                       Dim Message As FieldInfo = F.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                       If Message IsNot Nothing Then
                                           Texts.Add(Message.GetValue(F))
-                                          F.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.OK)
+                                          F.DialogResult = If(Answers.Count > 0, Answers.Dequeue, DialogResult.Cancel)
                                       Else
                                           Seen.Add(F)
                                           On_Form?.Invoke(F)
