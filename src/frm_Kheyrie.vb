@@ -18,13 +18,13 @@ Public Class frm_Kheyrie
         lblName.Text = ""
         If Not IsNumeric(txtCode.Text) Then Return
 
+        Code_KH = CLng(txtCode.Text)
         Dim Name_Kh As String = Nothing
-        Dim Result As Int64 = M_Madad.Get_Kheyrie_Name(User_Object.Code_User, User_Object.Pass, CLng(txtCode.Text) * 17, Name_Kh)
+        Dim Result As Int64 = M_Madad.Get_Kheyrie_Name(User_Object.Code_User, User_Object.Pass, Code_KH * 17, Name_Kh)
         If Result <= 0 Then
             MsgBox("کد موسسه شما در سرور تعریف نشده است")
             Return
         End If
-        Code_KH = CLng(txtCode.Text)
         lblName.Text = Name_Kh
         cmdSave.Enabled = True
     End Sub
