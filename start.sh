@@ -5,6 +5,7 @@ cd "$(dirname "$0")"
 dotnet build -nologo -v q src/MadadServer.vbproj >/dev/null
 stubs/SqlServer/start 1433
 stubs/MadadService/start 8085
+stubs/Printer/start
 # The setting MadadServer_Madad_Service_Madad points the program at the service stand-in.
 sed -i 's#http://[^<]*/Webservice/madad.asmx#http://127.0.0.1:8085/Webservice/madad.asmx#' src/bin/Debug/net48/MadadServer.exe.config
 if [ -z "$DISPLAY" ]; then

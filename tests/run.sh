@@ -6,6 +6,7 @@ cd "$(dirname "$0")/.."
 dotnet build -nologo -v q tests/MadadServer.Tests >/dev/null
 stubs/SqlServer/start 1433
 stubs/MadadService/start 8085
+stubs/Printer/start
 if [ -z "$DISPLAY" ]; then
     Xvfb :98 -screen 0 1280x900x24 >/dev/null 2>&1 &
     export DISPLAY=:98

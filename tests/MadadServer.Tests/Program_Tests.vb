@@ -27,23 +27,41 @@ Public Class Program_Tests
     End Sub
 
     <Fact>
-    Sub Report_Window_Lists_The_Fitting_Reports_Renders_The_Rows_And_Closes()
+    Sub Report_Window_Lists_The_Fitting_Reports_Renders_The_Rows_Prints_And_Closes()
         Dim Table As New DataTable
         Table.Columns.Add("نام")
         Table.Rows.Add("علی")
         Table.Rows.Add("زهرا")
+        ' The printer stand-in, CUPS's PDF printer, writes each printed job as a PDF into $HOME/PDF.
+        Dim Pdf_Folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim Printed As Integer = If(Directory.Exists(Pdf_Folder), Directory.GetFiles(Pdf_Folder, "*.pdf").Length, 0)
         Dim Reports As String() = Nothing, Lines As String() = Nothing
         Dialogs(Sub()
                     Dim View As New frm_View(Table, "Find", "گزارش")
                 End Sub,
                 Sub(F)
-                    Dim View As frm_View = F
+                    Dim View As frm_View = TryCast(F, frm_View)
+                    If View Is Nothing Then
+                        ' The print dialog: OK prints.
+                        F.AcceptButton.PerformClick()
+                        Return
+                    End If
                     Reports = View.CBM_Rpt.Items.Cast(Of String).ToArray
                     Lines = View.StiViewer.Page.Lines
-                    View.StiViewer.CloseButton.PerformClick()
+                    View.BeginInvoke(Sub()
+                                         View.cmdPrint.PerformClick()
+                                         View.StiViewer.CloseButton.PerformClick()
+                                     End Sub)
                 End Sub)
         Assert.Equal({"نتیجه جستجو"}, Reports)
         Assert.Equal({"گزارش", "نام", "علی", "زهرا"}, Lines)
+        ' Lets the closed report window go, so that no other test finds its buttons.
+        Application.DoEvents()
+        For Wait As Integer = 1 To 60
+            If Directory.Exists(Pdf_Folder) AndAlso Directory.GetFiles(Pdf_Folder, "*.pdf").Length > Printed Then Return
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.Fail("No PDF printed")
     End Sub
 
     Shared Function Unzip(ByVal Bytes As Byte(), ByVal Entry_Name As String) As String
