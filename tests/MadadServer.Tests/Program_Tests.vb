@@ -34,7 +34,7 @@ Public Class Program_Tests
         Table.Rows.Add("زهرا")
         ' The printer stand-in, CUPS's PDF printer, writes each printed job as a PDF into $HOME/PDF.
         Dim Pdf_Folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim Printed As Integer = If(Directory.Exists(Pdf_Folder), Directory.GetFiles(Pdf_Folder, "*.pdf").Length, 0)
+        Dim Printed As Integer = Directory.CreateDirectory(Pdf_Folder).GetFiles("*.pdf").Length
         Dim Reports As String() = Nothing, Lines As String() = Nothing
         Dialogs(Sub()
                     Dim View As New frm_View(Table, "Find", "گزارش")
@@ -58,7 +58,7 @@ Public Class Program_Tests
         ' Lets the closed report window go, so that no other test finds its buttons.
         Application.DoEvents()
         For Wait As Integer = 1 To 60
-            If Directory.Exists(Pdf_Folder) AndAlso Directory.GetFiles(Pdf_Folder, "*.pdf").Length > Printed Then Return
+            If Directory.GetFiles(Pdf_Folder, "*.pdf").Length > Printed Then Return
             Threading.Thread.Sleep(500)
         Next
         Assert.Fail("No PDF printed")
