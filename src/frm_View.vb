@@ -43,6 +43,7 @@ Public Class frm_View
         StiReport.RegData(cRpt_Dataset)
         On Error Resume Next
         L_Data()
+        Mdls_Data.Mdl_Wait_Remove(Me)
 
 
     End Sub
@@ -55,9 +56,15 @@ Public Class frm_View
             Dim index As Integer
             For Each ITEM_Rpt In My.Computer.FileSystem.GetFiles((My.Application.Info.DirectoryPath & "\SReport\"))
                 If My.Computer.FileSystem.GetFileInfo(ITEM_Rpt).Extension.ToUpper = ".MRT" Then
-                    StiReport.Load(ITEM_Rpt)
+                    Try
+                        StiReport.Load(ITEM_Rpt)
+                    Catch ex As Exception
+                        MsgBox(ITEM_Rpt & vbCrLf & ex.Message)
+                        Continue For
+                    End Try
                     If StiReport.ReportDescription = cRpt_Name Then
                         CBM_Rpt.Items.Add(StiReport.ReportAlias)
+                        ReDim Preserve zRPT_Name(index)
                         zRPT_Name(index) = ITEM_Rpt
                         index = index + 1
                     End If
