@@ -302,6 +302,7 @@ E:
                 Return Nothing
             End If
             Dim _Kh As New frm_Kheyrie(M_Madad, User_Object)
+            _Code_KH = _find_Dual_Data("Select Isnull(Code_Kh,0) FROM E_Kheyrie.dbo.Setting", Nothing, Nothing)
         End If
         If _Code_KH > 0 Then Return True
 
