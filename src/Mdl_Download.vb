@@ -26,14 +26,20 @@ Module Mdl_Download
         Try
             Dim FileNew, FileOld, Param As String
             FileNew = My.Application.Info.DirectoryPath & "\New_" & My.Application.Info.AssemblyName & ".exe" ' مسیر فایل جدید
-            FileOld = Replace(FileNew, "New_", "")  ' مسیر فایل قدیمی
+            FileOld = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"  ' مسیر فایل قدیمی
             Param = Command() ' دستور ارسال شده
             If Param.Trim = "Move" Then          '__________________ اسم و مسیر فایل پارامتر ارسال شده
+                For Each Old_Process As Process In Process.GetProcessesByName(IO.Path.GetFileNameWithoutExtension(FileOld))
+                    Old_Process.WaitForExit()    '_صبر تا بسته شدن نسخه قدیمی
+                Next
                 Kill(FileOld)                    '_پاک کردن فایل قدیمی
                 My.Computer.FileSystem.CopyFile(FileNew, FileOld)  '_ کپی کردن ورژن جدید
                 Shell(FileOld & " Del")
                 End
             ElseIf Param.Trim = "Del" Then
+                For Each New_Process As Process In Process.GetProcessesByName(IO.Path.GetFileNameWithoutExtension(FileNew))
+                    New_Process.WaitForExit()    '_صبر تا بسته شدن نسخه جدید
+                Next
                 Kill(FileNew)
             End If
         Catch ex As Exception
