@@ -1,12 +1,12 @@
 Imports System.Net
 Module Mdl_Download
-    Public Sub MDL_Download_File(ByVal _Usrl As String)
-        Dim desPath As String = My.Application.Info.DirectoryPath & "\New_" & getFileName(_Usrl)
+    Public Sub MDL_Download_File(ByVal _Url As String)
+        Dim desPath As String = My.Application.Info.DirectoryPath & "\New_" & getFileName(_Url)
 
         Dim wc As New WebClient
         Try
-            wc.DownloadFile(_Usrl, desPath)
-            Shell("New_" & getFileName(_Usrl) & " Move")
+            wc.DownloadFile(_Url, desPath)
+            Shell("New_" & getFileName(_Url) & " Move")
             End
             My.Computer.FileSystem.MoveFile(desPath, desPath)
         Catch ex As Exception
@@ -15,11 +15,8 @@ Module Mdl_Download
         End Try
     End Sub
     Private Function getFileName(ByVal url As String) As String
-        Dim tmpStr As String = String.Empty
         Dim arrList() As String = Split(url, "/")
-        Dim i As Integer = arrList.Length - 1
-        tmpStr = arrList(i).ToString
-        Return tmpStr
+        Return arrList(arrList.Length - 1)
     End Function
 
     Sub Main()
