@@ -13,7 +13,7 @@ Public Class frm_Server
         InitializeComponent()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frm_Server_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         M_Madad.Url = My.Settings.MadadServer_Madad_Service_Madad
         M_Madad.Timeout = 300000
 
@@ -244,13 +244,9 @@ E:
 
     Private Function Save_List_String() As String
         Dim List(DBL.Rows.Count - 1) As String
-        Dim _Value As String = Nothing
 
         For R As Integer = 0 To DBL.Rows.Count - 1
-            For C As Integer = 0 To DBL.Columns.Count - 1
-                List(R) = Join(DBL.Rows(R).ItemArray, vbTab)
-            Next
-            _Value = Nothing
+            List(R) = Join(DBL.Rows(R).ItemArray, vbTab)
         Next
         Return Join(List, vbNewLine)
     End Function
@@ -282,7 +278,7 @@ E:
     Private Sub cmd_List_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_List.Click
         Mdl_Wait(Me, "لطفا چند لحظه صبر كنيد...")
         Dim List_Madad() As Madad_Service.MadadObject = Nothing
-        Dim Result As Int64 = M_Madad.Get_BlackList(txtUser.Text, txtPass.Text, IIf(CMB_List.SelectedIndex = 0, True, False), List_Madad)
+        Dim Result As Int64 = M_Madad.Get_BlackList(txtUser.Text, txtPass.Text, CMB_List.SelectedIndex = 0, List_Madad)
         DBL_Create(DGW_List, Dbs_List, List_Madad, Result)
         Mdl_Wait_Remove(Me)
     End Sub
@@ -312,8 +308,7 @@ E:
 #End Region
 
     Private Sub cmd_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Print.Click
-        Dim _str As String = TabControl1.SelectedTab.Name
-        Select Case _str
+        Select Case TabControl1.SelectedTab.Name
             Case TabPage1.Name
                 If DBL.Rows.Count = 0 Then Exit Sub
                 Dim _View As New frm_View(DBL, "Madad", "گزارش")
