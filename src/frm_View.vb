@@ -51,10 +51,10 @@ Public Class frm_View
 
         Dim ITEM_Rpt As String
 
-        If My.Computer.FileSystem.DirectoryExists((My.Application.Info.DirectoryPath & "\SReport\")) Then
+        If My.Computer.FileSystem.DirectoryExists(My.Application.Info.DirectoryPath & "\SReport\") Then
 
             Dim index As Integer
-            For Each ITEM_Rpt In My.Computer.FileSystem.GetFiles((My.Application.Info.DirectoryPath & "\SReport\"))
+            For Each ITEM_Rpt In My.Computer.FileSystem.GetFiles(My.Application.Info.DirectoryPath & "\SReport\")
                 If My.Computer.FileSystem.GetFileInfo(ITEM_Rpt).Extension.ToUpper = ".MRT" Then
                     Try
                         StiReport.Load(ITEM_Rpt)
