@@ -23,19 +23,19 @@ Partial Class Z_Wait
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.ToltHelp = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ToolHelp = New System.Windows.Forms.ToolTip(Me.components)
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'ToltHelp
+        'ToolHelp
         '
-        Me.ToltHelp.AutoPopDelay = 5000
-        Me.ToltHelp.InitialDelay = 1000
-        Me.ToltHelp.ReshowDelay = 100
-        Me.ToltHelp.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Info
+        Me.ToolHelp.AutoPopDelay = 5000
+        Me.ToolHelp.InitialDelay = 1000
+        Me.ToolHelp.ReshowDelay = 100
+        Me.ToolHelp.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Info
         '
         'PictureBox1
         '
@@ -79,7 +79,7 @@ Partial Class Z_Wait
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents ToltHelp As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolHelp As System.Windows.Forms.ToolTip
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Timer1 As System.Windows.Forms.Timer

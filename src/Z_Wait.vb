@@ -39,12 +39,12 @@ Partial Public Class Z_Wait
     ''' <summary>
     ''' متن راهنمای کنترل
     ''' </summary>
-    Public zTooltTip As String
+    Public zToolTip As String
 
 
     ''' <summary>
     ''' متن عنوان کنترل
     ''' </summary>
-    Public Tool_Tatil As String
+    Public Tool_Title As String
 
 End Class
